@@ -308,9 +308,9 @@ Partial Public Class Frm_Main
             s_mKeyAv()
             s_KeyMouseDousa()
             s_KeyDosusa()
+            s_APPhyoji()
             s_Counthyo()
 
-            s_APPhyoji()
             s_AppWin()
         Else
             ' This restores the values saved on the last expand, so collapsing before any expand
@@ -322,15 +322,15 @@ Partial Public Class Frm_Main
 
     Private Sub s_Koushin()
         ' s_Counthyo copies Label15, Label40 and Label42, so it must stay after s_mKeyAv,
-        ' s_KeyMouseDousa and s_KeyDosusa. It also reads Label53/55/56/57 before s_APPhyoji
-        ' refreshes them.
+        ' s_KeyMouseDousa and s_KeyDosusa. It also reads Label53/55/56/57, so s_APPhyoji
+        ' refreshes them first.
         s_kadouG()
         s_Worstrennzoku()
         s_mKeyAv()
         s_KeyMouseDousa()
         s_KeyDosusa()
-        s_Counthyo()
         s_APPhyoji()
+        s_Counthyo()
         s_AppWin()
 
     End Sub
