@@ -133,4 +133,91 @@ Public Class FrmMainTests
         Assert.Equal("20", Cell(f, 22))
         Assert.Equal("0", f.Label56.Text)
     End Sub
+
+    <Fact>
+    Public Sub J4_DetailsOpenWithRefreshAndCloseBack()
+        Kikan(f, "a", 5)
+        Dim place = f.Location, height = f.Height
+        f.Button5.PerformClick()
+        Assert.Equal(470, f.Height)
+        Assert.Equal(100, f.Location.Y)
+        Assert.Equal(25, f.ListView1.Items.Count)
+        f.詳細の開閉ToolStripMenuItem.PerformClick()
+        Assert.Equal(height, f.Height)
+        Assert.Equal(place, f.Location)
+        f.詳細の開閉ToolStripMenuItem1.PerformClick()
+        Assert.Equal(470, f.Height)
+    End Sub
+
+    <Fact>
+    Public Sub J9_RunningApplicationsAreListed()
+        f.Button2.PerformClick()
+        Assert.Contains(Process.GetCurrentProcess().ProcessName, f.ListBox1.Items.Cast(Of String)())
+    End Sub
+
+    <Fact>
+    Public Sub J10_ChoosingWatchedAppsFillsOnceAndIgnoresRepeatsAndNoSelection()
+        f.ListBox1.Items.Add("appA")
+        f.Label53.Text = "9"
+        f.Label56.Text = "9"
+        f.Button6.PerformClick()
+        f.Button7.PerformClick()
+        Assert.Equal("", f.TextBox1.Text)
+        Assert.Equal("", f.TextBox2.Text)
+
+        f.ListBox1.SelectedIndex = 0
+        f.Button6.PerformClick()
+        f.Button7.PerformClick()
+        Assert.Equal("appA", f.TextBox1.Text)
+        Assert.Equal("appA", f.TextBox2.Text)
+        Assert.Equal("0", f.Label53.Text)
+        Assert.Equal("0", f.Label56.Text)
+
+        f.Label53.Text = "5"
+        f.Label56.Text = "5"
+        f.Button6.PerformClick()
+        f.Button7.PerformClick()
+        Assert.Equal("5", f.Label53.Text)
+        Assert.Equal("5", f.Label56.Text)
+    End Sub
+
+    <Fact>
+    Public Sub J13_J14_TopMostAndTransparencyToggle()
+        f.前面表示ToolStripMenuItem.PerformClick()
+        f.透明化ToolStripMenuItem.PerformClick()
+        Assert.True(f.TopMost)
+        Assert.Equal(0.5, f.Opacity)
+        f.前面表示ToolStripMenuItem.PerformClick()
+        f.透明化ToolStripMenuItem.PerformClick()
+        Assert.False(f.TopMost)
+        Assert.Equal(1.0, f.Opacity)
+    End Sub
+
+    <Fact>
+    Public Sub J17_J18_ClosingAppendsOneRecordThatTheHistoryShowsWithTheLiveRow()
+        Tojiru(f)
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        IO.Directory.SetCurrentDirectory(dir)
+        Dim first = Kidou()
+        Kikan(first, "a", 7)
+        Tojiru(first)
+        Dim lines = IO.File.ReadAllLines(IO.Directory.GetCurrentDirectory() & "\job\Trend.txt", System.Text.Encoding.GetEncoding("shift_JIS"))
+        Assert.Single(lines)
+        Dim fields = lines(0).Split("#"c)
+        Assert.Equal(28, fields.Length)
+        Assert.Equal("7", fields(12))
+
+        Dim second = Kidou()
+        Kikan(second, "a", 3)
+        second.Button8.PerformClick()
+        Dim t = CType(second.OwnedForms(0), Form_Trend)
+        For Each view In {t.ListView1, t.ListView2, t.ListView3}
+            Assert.Equal(2, view.Items.Count)
+            Assert.Equal(fields(0), view.Items(0).Text)
+        Next
+        Assert.Equal("7 回", t.ListView2.Items(0).SubItems(3).Text)
+        Assert.Equal("3 回", t.ListView2.Items(1).SubItems(3).Text)
+        Tojiru(second)
+    End Sub
 End Class

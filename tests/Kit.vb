@@ -45,6 +45,7 @@ Friend Module Kit
 
     ''' <summary>Closes the window (its FormClosing runs) and lets the default instance go.</summary>
     Sub Tojiru(ByVal f As Frm_Main)
+        If f.IsDisposed Then Return
         f.Close()
         f.Dispose()
     End Sub
