@@ -318,7 +318,6 @@ Partial Class Frm_Main
         '
         'ListBox1
         '
-        Me.ListBox1.ItemHeight = 12
         Me.ListBox1.Location = New System.Drawing.Point(8, 306)
         Me.ListBox1.Name = "ListBox1"
         Me.ListBox1.Size = New System.Drawing.Size(150, 64)

@@ -21,7 +21,11 @@ enum { WH_KEYBOARD_LL = 13, WH_MOUSE_LL = 14, WM_KEYDOWN = 0x100, WM_MOUSEMOVE =
        WM_LBUTTONDOWN = 0x201, WM_RBUTTONDOWN = 0x204, WM_MOUSEWHEEL = 0x20A };
 
 static HOOKPROC volatile keyProc, mouseProc;
-static pthread_once_t recordOnce = PTHREAD_ONCE_INIT;
+static pthread_mutex_t lock = PTHREAD_MUTEX_INITIALIZER;
+static pthread_t thread;
+static int running;              /* a record thread exists */
+static Display *control;         /* the record thread's control connection while it records */
+static XRecordContext context;
 static Display *display; /* for the window calls, on the caller's thread */
 
 static void mouse(uintptr_t msg, int x, int y, int wheel, uint32_t time)
@@ -58,33 +62,43 @@ static void onRecord(XPointer unused, XRecordInterceptData *data)
     XRecordFreeData(data);
 }
 
+/* Records until the last hook is removed, which disables the context. */
 static void *record(void *unused)
 {
-    Display *control = XOpenDisplay(NULL), *events = XOpenDisplay(NULL);
+    Display *ctl = XOpenDisplay(NULL), *events = XOpenDisplay(NULL);
     XRecordClientSpec clients = XRecordAllClients;
     XRecordRange *range = XRecordAllocRange();
-    XRecordContext context;
-    if (!control || !events || !range) return NULL;
-    range->device_events.first = KeyPress;
-    range->device_events.last = MotionNotify;
-    context = XRecordCreateContext(control, 0, &clients, 1, &range, 1);
-    XSync(control, False);
-    if (context) XRecordEnableContext(events, context, onRecord, NULL); /* runs until the process ends */
+    XRecordContext ctx = 0;
+    int go;
+    if (ctl && events && range) {
+        range->device_events.first = KeyPress;
+        range->device_events.last = MotionNotify;
+        ctx = XRecordCreateContext(ctl, 0, &clients, 1, &range, 1);
+        XSync(ctl, False);
+    }
+    pthread_mutex_lock(&lock);
+    go = ctx && (keyProc || mouseProc);
+    if (go) control = ctl, context = ctx;
+    pthread_mutex_unlock(&lock);
+    if (go) XRecordEnableContext(events, ctx, onRecord, NULL);
+    pthread_mutex_lock(&lock);
+    control = NULL, context = 0;
+    pthread_mutex_unlock(&lock);
+    if (ctx) XRecordFreeContext(ctl, ctx);
+    if (range) XFree(range);
+    if (ctl) XCloseDisplay(ctl);
+    if (events) XCloseDisplay(events);
     return NULL;
-}
-
-static void startRecord(void)
-{
-    pthread_t thread;
-    if (pthread_create(&thread, NULL, record, NULL) == 0) pthread_detach(thread);
 }
 
 intptr_t SetWindowsHookExW(int idHook, HOOKPROC lpfn, void *hMod, uint32_t dwThreadId)
 {
+    if (idHook != WH_KEYBOARD_LL && idHook != WH_MOUSE_LL) return 0;
+    pthread_mutex_lock(&lock);
     if (idHook == WH_KEYBOARD_LL) keyProc = lpfn;
-    else if (idHook == WH_MOUSE_LL) mouseProc = lpfn;
-    else return 0;
-    pthread_once(&recordOnce, startRecord);
+    else mouseProc = lpfn;
+    if (!running && pthread_create(&thread, NULL, record, NULL) == 0) running = 1;
+    pthread_mutex_unlock(&lock);
     return idHook;
 }
 
@@ -95,9 +109,19 @@ intptr_t SetWindowsHookEx(int idHook, HOOKPROC lpfn, void *hMod, uint32_t dwThre
 
 int UnhookWindowsHookEx(intptr_t hhk)
 {
+    int last;
+    if (hhk != WH_KEYBOARD_LL && hhk != WH_MOUSE_LL) return 0;
+    pthread_mutex_lock(&lock);
     if (hhk == WH_KEYBOARD_LL) keyProc = NULL;
-    else if (hhk == WH_MOUSE_LL) mouseProc = NULL;
-    else return 0;
+    else mouseProc = NULL;
+    last = running && !keyProc && !mouseProc;
+    if (last && context) {
+        XRecordDisableContext(control, context);
+        XFlush(control);
+    }
+    if (last) running = 0;
+    pthread_mutex_unlock(&lock);
+    if (last) pthread_join(thread, NULL); /* a recording thread left behind keeps the process from ending */
     return 1;
 }
 
