@@ -1,6 +1,3 @@
-Imports System.Drawing
-Imports jobAnalyzer
-
 Public Class FrmMainTests
     Implements IDisposable
 

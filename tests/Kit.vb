@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports System.Runtime.InteropServices
-Imports jobAnalyzer
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>Starts the main window the way the program does and reaches its private parts.</summary>
