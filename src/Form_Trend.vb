@@ -132,10 +132,6 @@ Public Class Form_Trend
                     End With
                     loop_cnt += 1
                 End While
-                If trendReader IsNot Nothing Then
-                    trendReader.Close()
-                    trendReader.Dispose()
-                End If
             End If
             '
             '日が変わっての立ち上がり時は現状を作る。'
@@ -147,6 +143,11 @@ Public Class Form_Trend
             ' shows the same message.
             MessageBox.Show("Startから１分以内のため一部データが表示できません")
 
+        Finally
+            If trendReader IsNot Nothing Then
+                trendReader.Close()
+                trendReader.Dispose()
+            End If
         End Try
     End Sub
     ' 現状作業中のモニタのデータをTrendの最後に付加する。

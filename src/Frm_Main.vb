@@ -279,9 +279,10 @@ Partial Public Class Frm_Main
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' The message only warns; the update below still runs.
+        ' Under a minute of data the message says so and nothing is updated.
         If mCount < 3 Then
             MessageBox.Show("データ取得が１分以内のためデータ更新できません")
+            Exit Sub
         End If
         s_Koushin()
     End Sub
