@@ -337,7 +337,7 @@ Partial Public Class Frm_Main
     End Sub
 
     'コンテキストメニュー処理
-    Private Sub 詳細を閉じるToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 詳細の開閉ToolStripMenuItem.Click
+    Private Sub 詳細の開閉ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 詳細の開閉ToolStripMenuItem.Click
         'Button5_Clickと同じ
         s_Ichi()
     End Sub
