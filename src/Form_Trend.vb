@@ -24,7 +24,6 @@ Public Class Form_Trend
     Private Sub Form_Trend_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Dim loop_cnt As Integer     ' ループ回数
-        Dim io As Boolean           ' FileIO
         Dim Cur_p As String         ' Filepath
         Dim lineBuf() As String     ' 行バッファー
         Dim trendReader As StreamReader
@@ -70,13 +69,10 @@ Public Class Form_Trend
             .Columns.Add("Key入力回数", 80, HorizontalAlignment.Right)
         End With
         Try
-            Cur_p = ""
             ' The path is built from the current working directory, which need not be the folder
             ' of the executable.
             Cur_p = System.IO.Directory.GetCurrentDirectory & "\job"
-            io = File.Exists(Cur_p & "\Trend.txt")
-            If io = True Then
-                trendReader = Nothing
+            If File.Exists(Cur_p & "\Trend.txt") Then
                 ' The file is read as Shift_JIS, so it must be written in that encoding or the
                 ' Japanese text will be garbled.
                 trendReader = New StreamReader(Cur_p & "\Trend.txt", Encoding.GetEncoding("shift_JIS"))

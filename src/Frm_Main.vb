@@ -69,13 +69,13 @@ Partial Public Class Frm_Main
         Label14.BackColor = Color.FromArgb(Val(iro(0)), Val(iro(1)), Val(iro(2)))
 
         '--最大速度　Keyの最大を表示
-        If Val(mKadouG1(0)) <= 60 Then
+        If mKadouG1(0) <= 60 Then
             Label13.Text = ""
         Else
             ' mLogDatas(11) keys over mKadouG1(0) seconds, times 60, rounded up. For example, 900
             ' over 450 gives 120.
-            Label13.Text = Math.Ceiling(Val(mLogDatas(11)) / Convert.ToDouble(mKadouG1(0)) * 60)
-            Label13.Width = System.Convert.ToInt32(Math.Ceiling(Val(mLogDatas(11)) / Convert.ToDouble(mKadouG1(0)) * 60 * 0.8))
+            Label13.Text = Math.Ceiling(Val(mLogDatas(11)) / mKadouG1(0) * 60)
+            Label13.Width = System.Convert.ToInt32(Math.Ceiling(Val(mLogDatas(11)) / mKadouG1(0) * 60 * 0.8))
 
             '-- Key/Mouseの色判定
             mW1 = s_KeyIro(Label13.Text)
@@ -207,7 +207,6 @@ Partial Public Class Frm_Main
 
     Private Sub 稼働中前アプリの表示ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 稼働中前アプリの表示ToolStripMenuItem.Click
         Dim mAppMei As String = ""
-        Dim mPId As String = ""
         Dim mWinMei As String = ""
         Dim mWinMeis As String = ""
         'すべてのプロセスを取得する 
@@ -220,8 +219,6 @@ Partial Public Class Frm_Main
         For Each p In app
             'ウィンドウのタイトルが付けられているものに限定する
             If String.IsNullOrEmpty(p.MainWindowTitle) = False Then
-                'プロセスIDを取得する()IntPtr HWndプロパティの値を、整数(Integer)にキャストしただけ
-                mPId = CInt(p.MainWindowHandle)
                 mAppMei = p.ProcessName
 
                 mWinMei = p.MainWindowTitle
@@ -592,8 +589,6 @@ Partial Public Class Frm_Main
     Private Sub s_AppWin()
         '-- Application Window 確認
         Dim mAppMei As String = ""
-        Dim mPId As String = ""
-        Dim mWinMei As String = ""
 
         '-- ListBiox クリア
         ListBox1.Items.Clear()
@@ -685,11 +680,11 @@ Partial Public Class Frm_Main
 
         '-- dataを表示用に加工　時間化、文字表示化
         '--  Window表示
-        Label53.Text = Math.Round(Val(mKanshiApp(0)) / 60, 1, MidpointRounding.AwayFromZero)
+        Label53.Text = Math.Round(mKanshiApp(0) / 60, 1, MidpointRounding.AwayFromZero)
         ' Key counts are whole numbers; only the rounding is applied.
-        Label55.Text = Math.Round(Val(mKanshiApp(1)), 0, MidpointRounding.AwayFromZero)
-        Label56.Text = Math.Round(Val(mKanshiApp(2)) / 60, 1, MidpointRounding.AwayFromZero)
-        Label57.Text = Math.Round(Val(mKanshiApp(3)), 0, MidpointRounding.AwayFromZero)
+        Label55.Text = Math.Round(mKanshiApp(1), 0, MidpointRounding.AwayFromZero)
+        Label56.Text = Math.Round(mKanshiApp(2) / 60, 1, MidpointRounding.AwayFromZero)
+        Label57.Text = Math.Round(mKanshiApp(3), 0, MidpointRounding.AwayFromZero)
     End Sub
     Private Sub CSVデータの出力先ホルダ名ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CSVデータの出力先ホルダ名ToolStripMenuItem.Click
         '-- 現在の作業ディレクトリの取得と修正
