@@ -9,7 +9,7 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub J1_StartOpensCompactWindowAndStartsCollection()
+    Public Sub StartOpensCompactWindowAndStartsCollection()
         Assert.True(f.Height < 250, "height " & f.Height)
         Assert.Equal(0, f.ListView1.Items.Count)
         Assert.True(f.Timer1.Enabled)
@@ -17,7 +17,7 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub J2_J3_HookedInputIsCountedEveryTickAndShownOnUpdate()
+    Public Sub HookedInputIsCountedEveryTickAndShownOnUpdate()
         ' The pointer over the window makes it the foreground window.
         f.Location = New Point(Cursor.Position.X - 40, Cursor.Position.Y - 40)
         Application.DoEvents()
@@ -40,7 +40,7 @@ Public Class FrmMainTests
         Assert.Equal("2", Cell(f, 12))
         Assert.Equal("1", Cell(f, 13))
         Assert.Equal("5", Cell(f, 14))
-        ' J5: 20 keys a period are 60/min, yellow; J6: 82 keys and clicks in 80 s are 29.5 thousand a day, green.
+        ' 20 keys a period are 60/min, yellow; 82 keys and clicks in 80 s are 29.5 thousand a day, green.
         Assert.Equal("60", f.Label14.Text)
         Assert.Equal("60", f.Label15.Text)
         Assert.Equal("60", f.Label13.Text)
@@ -53,7 +53,7 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub J5_J6_BarColoursChangeAtTheirBoundaries()
+    Public Sub BarColoursChangeAtTheirBoundaries()
         Dim blue = "0, 0, 255", green = "0, 255, 0", yellow = "255, 200, 0", red = "255, 0, 0"
         Dim cases(,) As String = {
             {"s_KeyIro", "151", blue}, {"s_KeyIro", "150", green}, {"s_KeyIro", "100", yellow},
@@ -66,7 +66,7 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub Buckets_FollowInputSwitchSilenceAndForegroundRules()
+    Public Sub BucketsFollowInputSwitchSilenceAndForegroundRules()
         Kikan(f, "a", 5)          ' 主体作業
         Kikan(f, "b", 5)          ' 切替
         For i = 1 To 15
@@ -84,7 +84,7 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub J7_RadioPairMovesAwayTimeBetweenWorkingAndLoss()
+    Public Sub RadioPairMovesAwayTimeBetweenWorkingAndLoss()
         Kikan(f, "a", 5)
         For i = 1 To 15
             Kikan(f, "a")
@@ -101,7 +101,7 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub J8_LongestContinuousRunIsKept()
+    Public Sub LongestContinuousRunIsKept()
         For i = 1 To 3
             Kikan(f, "a", 5)
         Next
@@ -115,7 +115,7 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub J11_WatchedAppGainsOnlyWhileInFront()
+    Public Sub WatchedAppGainsOnlyWhileInFront()
         f.ListBox1.Items.Add("appA")
         f.ListBox1.SelectedIndex = 0
         f.Button6.PerformClick()
@@ -132,7 +132,7 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub J4_DetailsOpenWithRefreshAndCloseBack()
+    Public Sub DetailsOpenWithRefreshAndCloseBack()
         Kikan(f, "a", 5)
         Dim place = f.Location, height = f.Height
         f.Button5.PerformClick()
@@ -147,13 +147,13 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub J9_RunningApplicationsAreListed()
+    Public Sub RunningApplicationsAreListed()
         f.Button2.PerformClick()
         Assert.Contains(Process.GetCurrentProcess().ProcessName, f.ListBox1.Items.Cast(Of String)())
     End Sub
 
     <Fact>
-    Public Sub J10_ChoosingWatchedAppsFillsOnceAndIgnoresRepeatsAndNoSelection()
+    Public Sub ChoosingWatchedAppsFillsOnceAndIgnoresRepeatsAndNoSelection()
         f.ListBox1.Items.Add("appA")
         f.Label53.Text = "9"
         f.Label56.Text = "9"
@@ -179,7 +179,7 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub J13_J14_TopMostAndTransparencyToggle()
+    Public Sub TopMostAndTransparencyToggle()
         f.前面表示ToolStripMenuItem.PerformClick()
         f.透明化ToolStripMenuItem.PerformClick()
         Assert.True(f.TopMost)
@@ -191,7 +191,7 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub J17_J18_ClosingAppendsOneRecordThatTheHistoryShowsWithTheLiveRow()
+    Public Sub ClosingAppendsOneRecordThatTheHistoryShowsWithTheLiveRow()
         Tojiru(f)
         Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(dir)
